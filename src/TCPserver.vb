@@ -1,0 +1,3 @@
+Public Class TCPserver
+
+End Class
