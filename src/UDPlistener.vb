@@ -55,6 +55,7 @@ Public Class UDPlistener
 
     Public Sub NewInitialize()
         _threadReceive = New Thread(AddressOf ReceiveMessages)
+        _threadReceive.IsBackground = True
         _threadReceive.Start()
     End Sub
 
