@@ -138,10 +138,10 @@ Public Class frmMain
             Dim TAoffMessage As String = INIhandler.INI_ReadValueFromFile("TPTA", "TAoffMessage", "", iniPath)
             If INIhandler.INI_ReadValueFromFile("TPTA", "TCPserver", "false", iniPath) Then
                 ' TCP server
-                If Not udpListener Is Nothing Then
-                    udpListener.destroy()
+                If Not tcpServer Is Nothing Then
+                    tcpServer.destroy()
                 End If
-                udpListener = New UDPlistener(listenerPort, TAonMessage, TAoffMessage, Me)
+                tcpServer = New TCPserver(listenerPort, TAonMessage, TAoffMessage, Me)
             ElseIf INIhandler.INI_ReadValueFromFile("TPTA", "UDPlistener", "false", iniPath) Then
                 ' UDP listener
                 If Not udpListener Is Nothing Then
