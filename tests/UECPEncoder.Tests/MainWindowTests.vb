@@ -1,0 +1,137 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+
+''' <summary>The jobs of the main window, each through settings.ini and frmMain as the program runs them.</summary>
+Public Class MainWindowTests
+
+    <Fact>
+    Public Sub AutomaticFileInputFillsEachOutputAndSendsIt()
+        Dim inputFile As String = Path.Combine(Folder, "input.txt")
+        File.WriteAllText(inputFile, "Artist - 5$ Song")
+        Using rx1 = NewReceiver(), rx2 = NewReceiver()
+            Dim form = OpenMain("udp1Active", "true", "receiverIP1", "127.0.0.1", "receiverPort1", PortOf(rx1), "radioText1", "Now: %1 by %0",
+                                "udp2Active", "true", "receiverIP2", "127.0.0.1", "receiverPort2", PortOf(rx2), "radioText2", "%0",
+                                "inputTXTfile", inputFile, "splitting", "Dash with spaces ( - )", "updateInterval", "50")
+
+            Assert.Equal(Ascii("Now: 5").Concat({CByte(&HAB)}).Concat(Ascii(" Song by Artist")), TextBytes(NextFrame(rx1)))
+            Assert.Equal(Ascii("Artist"), TextBytes(NextFrame(rx2)))
+            Assert.Equal("Now: 5$ Song by Artist", form.lblText1.Text)
+            Assert.Equal("Not active", form.lblText3.Text)
+            form.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AutomaticHttpInputIsSent()
+        Dim port As Integer = FreePort()
+        Using server As New HttpListener(), rx = NewReceiver()
+            server.Prefixes.Add("http://127.0.0.1:" & port & "/")
+            server.Start()
+            server.BeginGetContext(Sub(result)
+                                       Dim response = server.EndGetContext(result).Response
+                                       Dim body As Byte() = Ascii("On air<br>Morning show")
+                                       response.OutputStream.Write(body, 0, body.Length)
+                                       response.Close()
+                                   End Sub, Nothing)
+            Dim form = OpenMain("udp1Active", "true", "receiverIP1", "127.0.0.1", "receiverPort1", PortOf(rx), "radioText1", "%1",
+                                "inputType", "1", "inputHTTPurl", "http://127.0.0.1:" & port & "/now", "splitting", "Newline html (<br>)", "updateInterval", "50")
+
+            Assert.Equal(Ascii("Morning show"), TextBytes(NextFrame(rx)))
+            form.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ManualTextIsSentWithRefresh()
+        Using rx = NewReceiver()
+            Dim form = OpenMain("udp1Active", "true", "receiverIP1", "127.0.0.1", "receiverPort1", PortOf(rx), "siteAddress", "2", "encoderAddress", "1")
+            form.rdManualInput.Checked = True
+            form.txtManual.Text = "Hello radio"
+            form.cmdRefreshText.PerformClick()
+
+            Dim frame As Byte() = NextFrame(rx)
+            Assert.Equal({CByte(&HFE), CByte(2), CByte(1)}, frame.Take(3))
+            Assert.Equal(Ascii("Hello radio"), TextBytes(frame))
+            Assert.Equal(crcValue(BytesToString(frame.Skip(1).Take(frame.Length - 4).ToArray(), "")), frame.Skip(frame.Length - 3).Take(2))
+            Assert.Equal("Hello radio", form.lblText1.Text)
+            form.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TpBoxSendsTheTpTaFrame()
+        Using rx = NewReceiver()
+            Dim form = OpenMain("udp1Active", "true", "receiverIP1", "127.0.0.1", "receiverTPTAport1", PortOf(rx))
+            form.chkTP.Checked = True
+
+            Dim frame As Byte() = NextFrame(rx)
+            Assert.Equal(MEC.TA, frame(5))
+            Assert.Equal(2, frame(8))
+            form.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UdpMessagesSwitchTaOnAndOff()
+        Dim port As Integer = FreePort()
+        Using rx = NewReceiver(), sender As New UdpClient()
+            Dim form = OpenMain("udp1Active", "true", "receiverIP1", "127.0.0.1", "receiverTPTAport1", PortOf(rx),
+                                "TAlistener", "true", "UDPlistener", "true", "listenerPort", port, "TAonMessage", "TA ON", "TAoffMessage", "TA OFF")
+            sender.Send(Ascii("TA ON"), 5, "127.0.0.1", port)
+            Assert.Equal(1, NextFrame(rx)(8))
+            Assert.True(form.chkTA.Checked)
+
+            sender.Send(Ascii("TA OFF"), 6, "127.0.0.1", port)
+            Assert.Equal(0, NextFrame(rx)(8))
+            Assert.False(form.chkTA.Checked)
+            form.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TcpMessagesSwitchTaOnAndOffAfterAReload()
+        Dim port As Integer = FreePort()
+        Using rx = NewReceiver()
+            Dim form = OpenMain("udp1Active", "true", "receiverIP1", "127.0.0.1", "receiverTPTAport1", PortOf(rx),
+                                "TAlistener", "true", "TCPserver", "true", "listenerPort", port, "TAonMessage", "TA ON", "TAoffMessage", "TA OFF")
+            ' A reload replaces the server on the same port.
+            form.loadINI()
+            Using client As New TcpClient("127.0.0.1", port)
+                client.GetStream().Write(Ascii("TA ON"), 0, 5)
+                Assert.Equal(1, NextFrame(rx)(8))
+                Assert.True(form.chkTA.Checked)
+                client.GetStream().Write(Ascii("TA OFF"), 0, 6)
+                Assert.Equal(0, NextFrame(rx)(8))
+                Assert.False(form.chkTA.Checked)
+            End Using
+            Using client As New TcpClient("127.0.0.1", port)
+                client.GetStream().Write(Ascii("TA ON"), 0, 5)
+                Assert.Equal(1, NextFrame(rx)(8))
+            End Using
+            Assert.Contains("TCP server: Setting TA", form.rtxtLog.Text)
+            Assert.Contains("TCP server: Unsetting TA", form.rtxtLog.Text)
+            form.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PeriodicResendRepeatsTheLastText()
+        Using rx = NewReceiver()
+            Dim form = OpenMain("udp1Active", "true", "receiverIP1", "127.0.0.1", "receiverPort1", PortOf(rx), "periodicResend", "true", "RTtimeout", "1")
+            form.rdManualInput.Checked = True
+            form.txtManual.Text = "Again"
+            form.cmdRefreshText.PerformClick()
+
+            Dim sent As Date = Now
+            Assert.Equal(Ascii("Again"), TextBytes(NextFrame(rx)))
+            Assert.Equal(Ascii("Again"), TextBytes(NextFrame(rx)))
+            Assert.InRange((Now - sent).TotalSeconds, 0.8, 3)
+            ' Reloading without resend stops the timers.
+            WriteSettings()
+            form.loadINI()
+            form.Close()
+        End Using
+    End Sub
+
+End Class
