@@ -109,8 +109,8 @@ Public Class MainWindowTests
                 client.GetStream().Write(Ascii("TA ON"), 0, 5)
                 Assert.Equal(1, NextFrame(rx)(8))
             End Using
-            Assert.Contains("TCP server: Setting TA", form.rtxtLog.Text)
-            Assert.Contains("TCP server: Unsetting TA", form.rtxtLog.Text)
+            ' The listener's thread may still be writing the log while the frame arrives.
+            Assert.True(WaitFor(Function() form.rtxtLog.Text.Contains("TCP server: Setting TA") AndAlso form.rtxtLog.Text.Contains("TCP server: Unsetting TA")))
             form.Close()
         End Using
     End Sub
