@@ -33,7 +33,8 @@ Public Class TCPserver
     Public Sub ReceiveMessages()
         Try
             Do
-                Using client As TcpClient = _tcpListener.AcceptTcpClient()
+                Dim client As TcpClient = _tcpListener.AcceptTcpClient()
+                Try
                     Dim stream As NetworkStream = client.GetStream()
                     Dim buf(1023) As Byte
                     Dim count As Integer = stream.Read(buf, 0, buf.Length)
@@ -50,7 +51,12 @@ Public Class TCPserver
 
                         count = stream.Read(buf, 0, buf.Length)
                     End While
-                End Using
+                Catch ex As Exception
+                    ' A client that breaks off ends only its own connection.
+                    logError(ex.Message)
+                Finally
+                    client.Close()
+                End Try
             Loop
         Catch ex As Exception
             ' destroy() stops the listener, which ends the waiting AcceptTcpClient.
