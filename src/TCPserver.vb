@@ -8,7 +8,6 @@ Public Class TCPserver
     Dim _onMessage As String
     Dim _offMessage As String
     Private _callbackReference As IUECPCclient
-    Dim _threadReceive As Thread
 
     Public Sub New(ByVal port As Integer, ByVal onMessage As String, ByVal offMessage As String, ByVal callbackReference As IUECPCclient)
         _port = port
@@ -19,10 +18,10 @@ Public Class TCPserver
         Try
             _tcpListener = New TcpListener(IPAddress.Any, port)
             _tcpListener.Start()
-            _threadReceive = New Thread(AddressOf ReceiveMessages)
+            Dim threadReceive As New Thread(AddressOf ReceiveMessages)
 
-            _threadReceive.IsBackground = True
-            _threadReceive.Start()
+            threadReceive.IsBackground = True
+            threadReceive.Start()
 
         Catch ex As Exception
             logError(ex.Message)
