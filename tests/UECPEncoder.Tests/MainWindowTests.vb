@@ -28,12 +28,20 @@ Public Class MainWindowTests
         Using server As New HttpListener(), rx = NewReceiver()
             server.Prefixes.Add("http://127.0.0.1:" & port & "/")
             server.Start()
-            server.BeginGetContext(Sub(result)
-                                       Dim response = server.EndGetContext(result).Response
-                                       Dim body As Byte() = Ascii("On air<br>Morning show")
-                                       response.OutputStream.Write(body, 0, body.Length)
-                                       response.Close()
-                                   End Sub, Nothing)
+            ' Every read of the timer is answered: one left waiting would hold the window for its 10 s timeout.
+            Dim serve As AsyncCallback = Nothing
+            serve = Sub(result)
+                        Try
+                            Dim response = server.EndGetContext(result).Response
+                            server.BeginGetContext(serve, Nothing)
+                            Dim body As Byte() = Ascii("On air<br>Morning show")
+                            response.OutputStream.Write(body, 0, body.Length)
+                            response.Close()
+                        Catch ex As Exception
+                            ' The listener is closed at the end of the test.
+                        End Try
+                    End Sub
+            server.BeginGetContext(serve, Nothing)
             Dim form = OpenMain("udp1Active", "true", "receiverIP1", "127.0.0.1", "receiverPort1", PortOf(rx), "radioText1", "%1",
                                 "inputType", "1", "inputHTTPurl", "http://127.0.0.1:" & port & "/now", "splitting", "Newline html (<br>)", "updateInterval", "50")
 
@@ -75,16 +83,19 @@ Public Class MainWindowTests
     <Fact>
     Public Sub UdpMessagesSwitchTaOnAndOff()
         Dim port As Integer = FreePort()
+        File.Delete(Path.Combine(Folder, "log.log"))
         Using rx = NewReceiver(), sender As New UdpClient()
-            Dim form = OpenMain("udp1Active", "true", "receiverIP1", "127.0.0.1", "receiverTPTAport1", PortOf(rx),
+            Dim form = OpenMain("udp1Active", "true", "receiverIP1", "127.0.0.1", "receiverTPTAport1", PortOf(rx), "logActive", "true",
                                 "TAlistener", "true", "UDPlistener", "true", "listenerPort", port, "TAonMessage", "TA ON", "TAoffMessage", "TA OFF")
             sender.Send(Ascii("TA ON"), 5, "127.0.0.1", port)
-            Assert.Equal(1, NextFrame(rx)(8))
+            Assert.Equal(1, NextFrame(rx, False)(8))
             Assert.True(form.chkTA.Checked)
 
             sender.Send(Ascii("TA OFF"), 6, "127.0.0.1", port)
-            Assert.Equal(0, NextFrame(rx)(8))
+            Assert.Equal(0, NextFrame(rx, False)(8))
             Assert.False(form.chkTA.Checked)
+            ' The listener's thread logs the send after the frame; the window is closed once it is done.
+            Assert.True(WaitFor(Function() LoggedLines("Sent TA") = 2, False))
             form.Close()
         End Using
     End Sub
@@ -92,41 +103,46 @@ Public Class MainWindowTests
     <Fact>
     Public Sub TcpMessagesSwitchTaOnAndOffAfterAReload()
         Dim port As Integer = FreePort()
+        File.Delete(Path.Combine(Folder, "log.log"))
         Using rx = NewReceiver()
-            Dim form = OpenMain("udp1Active", "true", "receiverIP1", "127.0.0.1", "receiverTPTAport1", PortOf(rx),
+            Dim form = OpenMain("udp1Active", "true", "receiverIP1", "127.0.0.1", "receiverTPTAport1", PortOf(rx), "logActive", "true",
                                 "TAlistener", "true", "TCPserver", "true", "listenerPort", port, "TAonMessage", "TA ON", "TAoffMessage", "TA OFF")
             ' A reload replaces the server on the same port.
             form.loadINI()
             Using client As New TcpClient("127.0.0.1", port)
                 client.GetStream().Write(Ascii("TA ON"), 0, 5)
-                Assert.Equal(1, NextFrame(rx)(8))
+                Assert.Equal(1, NextFrame(rx, False)(8))
                 Assert.True(form.chkTA.Checked)
                 client.GetStream().Write(Ascii("TA OFF"), 0, 6)
-                Assert.Equal(0, NextFrame(rx)(8))
+                Assert.Equal(0, NextFrame(rx, False)(8))
                 Assert.False(form.chkTA.Checked)
             End Using
             Using client As New TcpClient("127.0.0.1", port)
                 client.GetStream().Write(Ascii("TA ON"), 0, 5)
-                Assert.Equal(1, NextFrame(rx)(8))
+                Assert.Equal(1, NextFrame(rx, False)(8))
             End Using
-            ' The listener's thread may still be writing the log while the frame arrives.
-            Assert.True(WaitFor(Function() form.rtxtLog.Text.Contains("TCP server: Setting TA") AndAlso form.rtxtLog.Text.Contains("TCP server: Unsetting TA")))
+            ' The server's thread logs the send after the frame.
+            Assert.True(WaitFor(Function() LoggedLines("Sent TA") = 3, False))
+            Assert.Equal(2, LoggedLines("TCP server: Setting TA"))
+            Assert.Equal(1, LoggedLines("TCP server: Unsetting TA"))
             form.Close()
         End Using
     End Sub
 
     <Fact>
     Public Sub PeriodicResendRepeatsTheLastText()
+        File.Delete(Path.Combine(Folder, "log.log"))
         Using rx = NewReceiver()
-            Dim form = OpenMain("udp1Active", "true", "receiverIP1", "127.0.0.1", "receiverPort1", PortOf(rx), "periodicResend", "true", "RTtimeout", "1")
+            Dim form = OpenMain("udp1Active", "true", "receiverIP1", "127.0.0.1", "receiverPort1", PortOf(rx), "logActive", "true", "periodicResend", "true", "RTtimeout", "1")
             form.rdManualInput.Checked = True
             form.txtManual.Text = "Again"
             form.cmdRefreshText.PerformClick()
 
             Dim sent As Date = Now
-            Assert.Equal(Ascii("Again"), TextBytes(NextFrame(rx)))
-            Assert.Equal(Ascii("Again"), TextBytes(NextFrame(rx)))
+            Assert.Equal(Ascii("Again"), TextBytes(NextFrame(rx, False)))
+            Assert.Equal(Ascii("Again"), TextBytes(NextFrame(rx, False)))
             Assert.InRange((Now - sent).TotalSeconds, 0.8, 3)
+            Assert.True(WaitFor(Function() LoggedLines("Restarted RT timer") >= 2, False))
             ' Reloading without resend stops the timers.
             WriteSettings()
             form.loadINI()

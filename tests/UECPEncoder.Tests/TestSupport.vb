@@ -44,21 +44,34 @@ Module TestSupport
         Return port
     End Function
 
-    ''' <summary>Runs the window messages (timers, clicks) until the condition holds or 10 s pass.</summary>
-    Public Function WaitFor(condition As Func(Of Boolean)) As Boolean
+    ''' <summary>
+    ''' Runs the window messages (timers, clicks) until the condition holds or 10 s pass. The listeners and the
+    ''' resend timers write the window from their own threads, and Mono may crash painting it meanwhile, so
+    ''' their tests wait with runMessages False.
+    ''' </summary>
+    Public Function WaitFor(condition As Func(Of Boolean), Optional runMessages As Boolean = True) As Boolean
         Dim deadline As Date = Now.AddSeconds(10)
         Do Until condition()
             If Now > deadline Then Return False
-            Application.DoEvents()
+            If runMessages Then Application.DoEvents()
             Threading.Thread.Sleep(10)
         Loop
         Return True
     End Function
 
     ''' <summary>The next datagram the receiver gets, waiting as WaitFor does.</summary>
-    Public Function NextFrame(receiver As UdpClient) As Byte()
-        Assert.True(WaitFor(Function() receiver.Available > 0), "no frame arrived")
+    Public Function NextFrame(receiver As UdpClient, Optional runMessages As Boolean = True) As Byte()
+        Assert.True(WaitFor(Function() receiver.Available > 0, runMessages), "no frame arrived")
         Return receiver.Receive(Nothing)
+    End Function
+
+    ''' <summary>How many lines of log.log beside the exe hold the text; the window may be writing it meanwhile.</summary>
+    Public Function LoggedLines(text As String) As Integer
+        Dim logFile As String = Path.Combine(Folder, "log.log")
+        If Not File.Exists(logFile) Then Return 0
+        Using reader As New StreamReader(New FileStream(logFile, FileMode.Open, FileAccess.Read, FileShare.ReadWrite Or FileShare.Delete))
+            Return reader.ReadToEnd().Split({vbCrLf}, StringSplitOptions.None).Count(Function(line) line.Contains(text))
+        End Using
     End Function
 
     ''' <summary>The text bytes of an unstuffed RT frame: after the header and the leading zero byte.</summary>
