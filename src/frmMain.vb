@@ -246,6 +246,16 @@ Public Class frmMain
             localLog = localLog.Substring(idx + 1)
             logLines -= 1
         End If
+        ' Listener and resend threads log too. Under Mono a text box changed from another thread
+        ' while it paints throws, so the box is written on the window's own thread.
+        If rtxtLog.InvokeRequired Then
+            rtxtLog.BeginInvoke(New MethodInvoker(AddressOf showLog))
+        Else
+            showLog()
+        End If
+    End Sub
+
+    Private Sub showLog()
         rtxtLog.Text = localLog
         ScrollToBottom(rtxtLog)
     End Sub
