@@ -20,6 +20,28 @@ Public Class LoggingTests
     End Sub
 
     <Fact>
+    Public Sub LinesFromAnotherThreadReachTheScreenWhileItPaints()
+        Dim failure As Exception = Nothing
+        Dim onFailure As Threading.ThreadExceptionEventHandler = Sub(sender, e) failure = e.Exception
+        AddHandler Application.ThreadException, onFailure
+        Using form = OpenMain()
+            ' As a listener or resend thread logs while the window paints.
+            Dim writer As New Threading.Thread(Sub()
+                                                   For i As Integer = 1 To 300
+                                                       form.uecpLog("thread line " & i)
+                                                   Next
+                                               End Sub)
+            writer.Start()
+            Assert.True(WaitFor(Function()
+                                    form.rtxtLog.Refresh()
+                                    Return Not writer.IsAlive AndAlso form.rtxtLog.Text.Contains("thread line 300")
+                                End Function))
+        End Using
+        RemoveHandler Application.ThreadException, onFailure
+        Assert.Null(failure)
+    End Sub
+
+    <Fact>
     Public Sub ALogPast6MiBIsMovedAside()
         Dim logFile As String = Path.Combine(Folder, "log.log")
         Using form = OpenMain()

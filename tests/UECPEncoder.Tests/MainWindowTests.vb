@@ -88,14 +88,14 @@ Public Class MainWindowTests
             Dim form = OpenMain("udp1Active", "true", "receiverIP1", "127.0.0.1", "receiverTPTAport1", PortOf(rx), "logActive", "true",
                                 "TAlistener", "true", "UDPlistener", "true", "listenerPort", port, "TAonMessage", "TA ON", "TAoffMessage", "TA OFF")
             sender.Send(Ascii("TA ON"), 5, "127.0.0.1", port)
-            Assert.Equal(1, NextFrame(rx, False)(8))
+            Assert.Equal(1, NextFrame(rx)(8))
             Assert.True(form.chkTA.Checked)
 
             sender.Send(Ascii("TA OFF"), 6, "127.0.0.1", port)
-            Assert.Equal(0, NextFrame(rx, False)(8))
+            Assert.Equal(0, NextFrame(rx)(8))
             Assert.False(form.chkTA.Checked)
             ' The listener's thread logs the send after the frame; the window is closed once it is done.
-            Assert.True(WaitFor(Function() LoggedLines("Sent TA") = 2, False))
+            Assert.True(WaitFor(Function() LoggedLines("Sent TA") = 2))
             form.Close()
         End Using
     End Sub
@@ -111,18 +111,18 @@ Public Class MainWindowTests
             form.loadINI()
             Using client As New TcpClient("127.0.0.1", port)
                 client.GetStream().Write(Ascii("TA ON"), 0, 5)
-                Assert.Equal(1, NextFrame(rx, False)(8))
+                Assert.Equal(1, NextFrame(rx)(8))
                 Assert.True(form.chkTA.Checked)
                 client.GetStream().Write(Ascii("TA OFF"), 0, 6)
-                Assert.Equal(0, NextFrame(rx, False)(8))
+                Assert.Equal(0, NextFrame(rx)(8))
                 Assert.False(form.chkTA.Checked)
             End Using
             Using client As New TcpClient("127.0.0.1", port)
                 client.GetStream().Write(Ascii("TA ON"), 0, 5)
-                Assert.Equal(1, NextFrame(rx, False)(8))
+                Assert.Equal(1, NextFrame(rx)(8))
             End Using
             ' The server's thread logs the send after the frame.
-            Assert.True(WaitFor(Function() LoggedLines("Sent TA") = 3, False))
+            Assert.True(WaitFor(Function() LoggedLines("Sent TA") = 3))
             Assert.Equal(2, LoggedLines("TCP server: Setting TA"))
             Assert.Equal(1, LoggedLines("TCP server: Unsetting TA"))
             form.Close()
@@ -139,10 +139,10 @@ Public Class MainWindowTests
             form.cmdRefreshText.PerformClick()
 
             Dim sent As Date = Now
-            Assert.Equal(Ascii("Again"), TextBytes(NextFrame(rx, False)))
-            Assert.Equal(Ascii("Again"), TextBytes(NextFrame(rx, False)))
+            Assert.Equal(Ascii("Again"), TextBytes(NextFrame(rx)))
+            Assert.Equal(Ascii("Again"), TextBytes(NextFrame(rx)))
             Assert.InRange((Now - sent).TotalSeconds, 0.8, 3)
-            Assert.True(WaitFor(Function() LoggedLines("Restarted RT timer") >= 2, False))
+            Assert.True(WaitFor(Function() LoggedLines("Restarted RT timer") >= 2))
             ' Reloading without resend stops the timers.
             WriteSettings()
             form.loadINI()

@@ -44,24 +44,20 @@ Module TestSupport
         Return port
     End Function
 
-    ''' <summary>
-    ''' Runs the window messages (timers, clicks) until the condition holds or 10 s pass. The listeners and the
-    ''' resend timers write the window from their own threads, and Mono may crash painting it meanwhile, so
-    ''' their tests wait with runMessages False.
-    ''' </summary>
-    Public Function WaitFor(condition As Func(Of Boolean), Optional runMessages As Boolean = True) As Boolean
+    ''' <summary>Runs the window messages (timers, clicks, log lines) until the condition holds or 10 s pass.</summary>
+    Public Function WaitFor(condition As Func(Of Boolean)) As Boolean
         Dim deadline As Date = Now.AddSeconds(10)
         Do Until condition()
             If Now > deadline Then Return False
-            If runMessages Then Application.DoEvents()
+            Application.DoEvents()
             Threading.Thread.Sleep(10)
         Loop
         Return True
     End Function
 
     ''' <summary>The next datagram the receiver gets, waiting as WaitFor does.</summary>
-    Public Function NextFrame(receiver As UdpClient, Optional runMessages As Boolean = True) As Byte()
-        Assert.True(WaitFor(Function() receiver.Available > 0, runMessages), "no frame arrived")
+    Public Function NextFrame(receiver As UdpClient) As Byte()
+        Assert.True(WaitFor(Function() receiver.Available > 0), "no frame arrived")
         Return receiver.Receive(Nothing)
     End Function
 
