@@ -54,6 +54,7 @@ Public Class UECPsender
 
     Public Sub setResend(ByVal value As Boolean)
         _resend = value
+        If Not value Then destroy()
     End Sub
 
     ''' <summary>

@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
+Imports System.Reflection
 
 ''' <summary>The jobs of the main window, each through settings.ini and frmMain as the program runs them.</summary>
 Public Class MainWindowTests
@@ -143,6 +144,10 @@ Public Class MainWindowTests
             Assert.Equal(Ascii("Again"), TextBytes(NextFrame(rx)))
             Assert.InRange((Now - sent).TotalSeconds, 0.8, 3)
             Assert.True(WaitFor(Function() LoggedLines("Restarted RT timer") >= 2))
+            ' Turning resend off stops the timer that is running.
+            GetType(frmMain).GetField("uecpUDPsender", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)(0).setResend(False)
+            Threading.Thread.Sleep(1500)
+            Assert.Equal(0, rx.Available)
             ' Reloading without resend stops the timers.
             WriteSettings()
             form.loadINI()
