@@ -134,14 +134,14 @@ Public Class UECPsender
     End Function
 
     ''' <summary>
-    ''' Fills %0, %1 and so on with the matching array entries. If any %0..%20 token remains, the
-    ''' default text is sent instead.
+    ''' Fills %0, %1 and so on with the matching array entries, the highest first, so that %1 does
+    ''' not take the start of %10. If any %0..%20 token remains, the default text is sent instead.
     ''' </summary>
     Public Function sendRT(ByVal message As String()) As String
         If Not _active Then Return "Not active"
         Try
             Dim str As String = _RtString
-            For i As Integer = 0 To message.Length - 1
+            For i As Integer = message.Length - 1 To 0 Step -1
                 str = str.Replace("%" & i, message(i))
             Next
             If stillContainsPlaceholders(str) Then

@@ -20,12 +20,15 @@ Public Class InputTests
     End Sub
 
     <Fact>
-    Public Sub PlaceholdersLeftUnfilledSendTheDefaultText()
+    Public Sub PlaceholdersAreFilledHighestFirstAndUnfilledOnesSendTheDefaultText()
         Using rx = NewReceiver()
             Dim sender As New UECPsender("UDP 1", "%1 by %0", "Default text", 0, 0, True, False, 1, 1, "127.0.0.1", PortOf(rx), 0, False, Nothing)
 
             Assert.Equal("Default text", sender.sendRT({"Artist"}))
             Assert.Equal(Ascii("Default text"), TextBytes(NextFrame(rx)))
+            ' %1 does not take the start of %10.
+            Dim tenth As New UECPsender("UDP 1", "%10 / %1", "Default text", 0, 0, True, False, 1, 1, "127.0.0.1", PortOf(rx), 0, False, Nothing)
+            Assert.Equal("k / b", tenth.sendRT("abcdefghijk".Select(Function(c) c.ToString()).ToArray()))
         End Using
     End Sub
 
