@@ -290,6 +290,11 @@ Public Class frmSettings
     Private Sub btnEncodings_Click(sender As System.Object, e As System.EventArgs) Handles btnEncodings.Click
         Dim s As String = ""
 
+        If cmbSplitting.SelectedIndex < 0 Then
+            MsgBox("Please select the splitting first! ", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+
         frmEncodings.Show(Me)
         frmEncodings.setText("Working...")
         ' Forces "Working..." to paint before the loop blocks the UI thread while every encoding

@@ -75,6 +75,22 @@ Public Class SettingsTests
             result.Close()
             Global.UECPEncoder.My.MyProject.Forms.frmEncodings.Close()
         End Using
+
+        ' A listener port of 0 stops the load before a splitting is chosen: the encoding test then
+        ' asks for one instead of failing. The timer answers the message box as a user does.
+        WriteSettings("listenerPort", "0")
+        Using form As New frmSettings(), closer As New Timer With {.Interval = 100}
+            form.Show()
+            Assert.Equal(-1, form.cmbSplitting.SelectedIndex)
+            AddHandler closer.Tick, Sub()
+                                        For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                            box.Close()
+                                        Next
+                                    End Sub
+            closer.Start()
+            form.btnEncodings.PerformClick()
+            Assert.False(Global.UECPEncoder.My.MyProject.Forms.frmEncodings.Visible)
+        End Using
     End Sub
 
 End Class
