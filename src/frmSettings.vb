@@ -295,6 +295,12 @@ Public Class frmSettings
             Exit Sub
         End If
 
+        ' As in the source test, Custom stands for the user's own separator.
+        Dim separator As String = Splitter.getSplitter(cmbSplitting.SelectedItem.ToString)
+        If separator.Equals("Custom") Then
+            separator = txtCustom.Text
+        End If
+
         frmEncodings.Show(Me)
         frmEncodings.setText("Working...")
         ' Forces "Working..." to paint before the loop blocks the UI thread while every encoding
@@ -309,9 +315,9 @@ Public Class frmSettings
             Dim s1 As String = ""
 
             If rdLocalfile.Checked Then
-                reader = New FileReader(txtLocalPath.Text, encs(i).GetEncoding.HeaderName, Splitter.getSplitter(cmbSplitting.SelectedItem.ToString))
+                reader = New FileReader(txtLocalPath.Text, encs(i).GetEncoding.HeaderName, separator)
             ElseIf rdHttp.Checked Then
-                reader = New HTTPreader(txtUrl.Text, encs(i).GetEncoding.HeaderName, Splitter.getSplitter(cmbSplitting.SelectedItem.ToString))
+                reader = New HTTPreader(txtUrl.Text, encs(i).GetEncoding.HeaderName, separator)
             End If
             Try
                 ' Only the first segment is shown per encoding. An encoding whose read throws, or
