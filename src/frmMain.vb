@@ -131,6 +131,17 @@ Public Class frmMain
         chkTA.Checked = False
         oldTA = False
 
+        ' A reload ends the listener started before, so that one turned off or replaced by the
+        ' other kind no longer switches TA.
+        If Not tcpServer Is Nothing Then
+            tcpServer.destroy()
+            tcpServer = Nothing
+        End If
+        If Not udpListener Is Nothing Then
+            udpListener.destroy()
+            udpListener = Nothing
+        End If
+
         ' Starts UDP TP/TA listener
         If INIhandler.INI_ReadValueFromFile("TPTA", "TAlistener", "false", iniPath) Then
             Dim listenerPort As Integer = INIhandler.INI_ReadValueFromFile("TPTA", "listenerPort", 3330, iniPath)
@@ -138,15 +149,9 @@ Public Class frmMain
             Dim TAoffMessage As String = INIhandler.INI_ReadValueFromFile("TPTA", "TAoffMessage", "", iniPath)
             If INIhandler.INI_ReadValueFromFile("TPTA", "TCPserver", "false", iniPath) Then
                 ' TCP server
-                If Not tcpServer Is Nothing Then
-                    tcpServer.destroy()
-                End If
                 tcpServer = New TCPserver(listenerPort, TAonMessage, TAoffMessage, Me)
             ElseIf INIhandler.INI_ReadValueFromFile("TPTA", "UDPlistener", "false", iniPath) Then
                 ' UDP listener
-                If Not udpListener Is Nothing Then
-                    udpListener.destroy()
-                End If
                 udpListener = New UDPlistener(listenerPort, TAonMessage, TAoffMessage, Me)
             End If
         End If

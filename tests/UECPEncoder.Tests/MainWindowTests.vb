@@ -97,6 +97,12 @@ Public Class MainWindowTests
             Assert.False(form.chkTA.Checked)
             ' The listener's thread logs the send after the frame; the window is closed once it is done.
             Assert.True(WaitFor(Function() LoggedLines("Sent TA") = 2))
+            ' Once the listener is turned off and the settings reloaded, a message switches nothing.
+            WriteSettings("udp1Active", "true", "receiverIP1", "127.0.0.1", "receiverTPTAport1", PortOf(rx), "TAonMessage", "TA ON")
+            form.loadINI()
+            sender.Send(Ascii("TA ON"), 5, "127.0.0.1", port)
+            Threading.Thread.Sleep(500)
+            Assert.Equal(0, rx.Available)
             form.Close()
         End Using
     End Sub
