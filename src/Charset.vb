@@ -295,7 +295,7 @@ Module Charset
 				Return &HAA
 			Case "$"c
 				Return &HAB
-			Case "°"c
+			Case "º"c
 				Return &HB0
 			Case "¹"c
 				Return &HB1
