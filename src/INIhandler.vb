@@ -50,7 +50,7 @@ Module INIhandler
         objStreamReader = New StreamReader(objFileStream)
 
         Do While objStreamReader.Peek <> -1
-            If InStr(objStreamReader.ReadLine, strSection, CompareMethod.Binary) Then
+            If objStreamReader.ReadLine.Trim = "[" & strSection & "]" Then
                 objStreamReader.Close()
                 Return True
             End If
