@@ -23,6 +23,7 @@ Module CRC
         ' Wait only after ReadToEnd, because waiting first can block for good once the child fills
         ' the redirected output pipe.
         p.WaitForExit()
+        p.Dispose()
         If output.Contains("0x") And output.Length = 6 Then
             returnValue(0) = hexStringToByte(output.Substring(2, 2))
             returnValue(1) = hexStringToByte(output.Substring(4, 2))
