@@ -1,4 +1,5 @@
 Imports System.Timers
+Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' Radio text goes to one port and TP/TA to another. While resending is on, timers repeat the last
@@ -134,15 +135,16 @@ Public Class UECPsender
     End Function
 
     ''' <summary>
-    ''' Fills %0, %1 and so on with the matching array entries, the highest first, so that %1 does
-    ''' not take the start of %10. If any %0..%20 token remains, the default text is sent instead.
+    ''' Fills %0, %1 and so on with the matching array entries. A token followed by another digit is
+    ''' a longer one, so %1 does not take the start of %10. If any %0..%20 token remains, the
+    ''' default text is sent instead.
     ''' </summary>
     Public Function sendRT(ByVal message As String()) As String
         If Not _active Then Return "Not active"
         Try
             Dim str As String = _RtString
-            For i As Integer = message.Length - 1 To 0 Step -1
-                str = str.Replace("%" & i, message(i))
+            For i As Integer = 0 To message.Length - 1
+                str = Regex.Replace(str, "%" & i & "(?![0-9])", message(i).Replace("$", "$$"))
             Next
             If stillContainsPlaceholders(str) Then
                 log("Could not replace all placeholders: " & str & ". Using default string.")

@@ -20,7 +20,7 @@ Public Class InputTests
     End Sub
 
     <Fact>
-    Public Sub PlaceholdersAreFilledHighestFirstAndUnfilledOnesSendTheDefaultText()
+    Public Sub PlaceholdersAreFilledByTheirWholeNumberAndUnfilledOnesSendTheDefaultText()
         Using rx = NewReceiver()
             Dim sender As New UECPsender("UDP 1", "%1 by %0", "Default text", 0, 0, True, False, 1, 1, "127.0.0.1", PortOf(rx), 0, False, Nothing)
 
@@ -29,6 +29,7 @@ Public Class InputTests
             ' %1 does not take the start of %10.
             Dim tenth As New UECPsender("UDP 1", "%10 / %1", "Default text", 0, 0, True, False, 1, 1, "127.0.0.1", PortOf(rx), 0, False, Nothing)
             Assert.Equal("k / b", tenth.sendRT("abcdefghijk".Select(Function(c) c.ToString()).ToArray()))
+            Assert.Equal("Default text", tenth.sendRT({"a", "b"}))
         End Using
     End Sub
 
