@@ -88,9 +88,14 @@ Public Class MainWindowTests
         Using rx = NewReceiver(), sender As New UdpClient()
             Dim form = OpenMain("udp1Active", "true", "receiverIP1", "127.0.0.1", "receiverTPTAport1", PortOf(rx), "logActive", "true",
                                 "TAlistener", "true", "UDPlistener", "true", "listenerPort", port, "TAonMessage", "TA ON", "TAoffMessage", "TA OFF")
+            Dim listener As Object = GetType(frmMain).GetField("udpListener", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
+            Dim threadField As FieldInfo = GetType(UDPlistener).GetField("_threadReceive", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim firstThread As Object = threadField.GetValue(listener)
             sender.Send(Ascii("TA ON"), 5, "127.0.0.1", port)
             Assert.Equal(1, NextFrame(rx)(8))
             Assert.True(form.chkTA.Checked)
+            ' The thread that waits for the next message is in the background too, so it keeps no closed program alive.
+            Assert.True(WaitFor(Function() threadField.GetValue(listener) IsNot firstThread AndAlso threadField.GetValue(listener).IsBackground))
 
             sender.Send(Ascii("TA OFF"), 6, "127.0.0.1", port)
             Assert.Equal(0, NextFrame(rx)(8))
