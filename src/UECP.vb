@@ -2,8 +2,8 @@ Imports System.Text
 
 Module UECP
 
-    Dim STA As Byte = Convert.ToByte(254)
-    Dim STP As Byte = Convert.ToByte(255)
+    Dim STA As Byte = 254
+    Dim STP As Byte = 255
     ''' <summary>
     ''' This one counter is shared by every frame from every sender. It runs 1..255 and wraps from
     ''' 255 to 1, never 0.
@@ -51,13 +51,13 @@ Module UECP
     Private Function byteStuffing(ByVal input As Byte()) As Byte()
         Dim newLength As Integer = input.Length - 1
         For i As Integer = 1 To input.Length - 2
-            If input.GetValue(i) = STA Then
+            If input(i) = STA Then
                 newLength += 1
             End If
-            If input.GetValue(i) = STP Then
+            If input(i) = STP Then
                 newLength += 1
             End If
-            If input.GetValue(i) = &HFD Then   ' FDh
+            If input(i) = &HFD Then   ' FDh
                 newLength += 1
             End If
         Next
@@ -68,7 +68,7 @@ Module UECP
 
         Dim insertCount As Integer = 1
         For i As Integer = 1 To input.Length - 2
-            If (input.GetValue(i) = STA) Then
+            If (input(i) = STA) Then
                 returnValue(insertCount) = &HFD   '253 or FDh
                 returnValue(insertCount + 1) = 1
                 insertCount += 2
