@@ -32,7 +32,6 @@ Public Class UDPlistener
     Public Sub ReceiveMessages()
         Try
             Dim buf As Byte() = _udpClient.Receive(_remoteIpEndPoint)
-            Dim message As New BitArray(buf)
 
             Dim data As String = Encoding.ASCII.GetString(buf)
 
