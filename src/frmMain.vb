@@ -280,7 +280,7 @@ Public Class frmMain
     Private Sub lblCopyright_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub rdReadFile_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdAutomaticRead.CheckedChanged
+    Private Sub rdAutomaticRead_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdAutomaticRead.CheckedChanged
         If Not rdManualInput.Checked Then
             groupManual.Enabled = False
             ' Clearing lastInput makes the next tick resend the text it reads, even if that text
