@@ -29,7 +29,7 @@ Public Class frmMain
         SendMessage(RTBName.Handle, WM_SCROLL, New IntPtr(SB_PAGEBOTTOM), IntPtr.Zero)
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Application.EnableVisualStyles()
 
         ' Check if already an instace of the program is running
